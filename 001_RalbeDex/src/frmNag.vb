@@ -1,0 +1,17 @@
+Option Strict Off
+Option Explicit On
+Public Class frmNag
+
+	Public Sub New()
+		MyBase.New()
+		
+		'This call is required by the Windows Form Designer.
+		InitializeComponent()
+		
+		AddHandler AxWebBrowser.NavigateComplete2, AddressOf AxWebBrowser_NavigateComplete2
+	End Sub
+
+    Private Sub frmNag_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.AxWebBrowser.Navigate("about:blank")
+    End Sub
+End Class

@@ -19,13 +19,17 @@ Public Class PdfViewer
 
         key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Adobe\Acrobat Reader\6.0", True)
         If Not (key Is Nothing) Then
-            key.CreateSubKey("AVAlert").SetValue("cCheckbox", 1)
+            Using AVAlert As Microsoft.Win32.RegistryKey = key.CreateSubKey("AVAlert")
+                AVAlert.SetValue("cCheckbox", 1)
+            End Using
             key.Close()
         End If
 
         key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Adobe\Adobe Acrobat\6.0", True)
         If Not (key Is Nothing) Then
-            key.CreateSubKey("AVAlert").SetValue("cCheckbox", 1)
+            Using AVAlert As Microsoft.Win32.RegistryKey = key.CreateSubKey("AVAlert")
+                AVAlert.SetValue("cCheckbox", 1)
+            End Using
             key.Close()
         End If
 
